@@ -241,7 +241,7 @@ Partial Class PwmcControlForm
         '
         'SerialPort1
         '
-        Me.SerialPort1.DiscardNull = True
+        Try : Me.SerialPort1.DiscardNull = True : Catch ex As System.NotImplementedException : End Try 'Mono has no DiscardNull
         Me.SerialPort1.ReadTimeout = 2000
         Me.SerialPort1.WriteTimeout = 2000
         '

@@ -192,7 +192,7 @@ Connectwhileend:
             SerialPort1.PortName = pname
             ' Overrides the designer's 2000 ms, so every ReadTo waits up to 4 s.
             SerialPort1.ReadTimeout = 4000
-            SerialPort1.DiscardNull = True
+            Try : SerialPort1.DiscardNull = True : Catch ex As NotImplementedException : End Try 'Mono has no DiscardNull
             Try
                 SerialPort1.Open()
             Catch ex As UnauthorizedAccessException

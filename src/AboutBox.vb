@@ -1,0 +1,19 @@
+''' <summary>
+''' Help > About: the program's title, version, company, copyright and description, read from
+''' the assembly through My.Application.Info.
+''' </summary>
+Public NotInheritable Class AboutBox
+
+    Private Sub AboutBox_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.Text = "About " & My.Application.Info.Title
+        LabelProductName.Text = My.Application.Info.ProductName
+        LabelVersion.Text = "Version " & My.Application.Info.Version.ToString
+        LabelCompanyName.Text = My.Application.Info.CompanyName
+        LabelCopyright.Text = My.Application.Info.Copyright
+        TextBoxDescription.Text = My.Application.Info.Description
+    End Sub
+
+    Private Sub OKButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OKButton.Click
+        Me.Close()
+    End Sub
+End Class
