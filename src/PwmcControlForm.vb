@@ -648,10 +648,10 @@ Connectwhileend:
             ' must be the last text before the '*'. Any other remainder is shown as peak enabled.
             If M = "OFF" Then
                 Button5.Text = "Peak Enable"
-
+                peak = False
             Else
                 Button5.Text = "Peak Disable"
-
+                peak = True
             End If
 
         End If
@@ -903,8 +903,8 @@ Connectwhileend:
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         If SerialPort1.IsOpen Then
             If connect Then
-                ' peak is set True on connect for version 3.2 and later and changed only here. The
-                ' PNH Mode reply updates the button text but not this flag.
+                ' peak follows the PNH Mode reply, read on connect and by Read, and flips with each
+                ' click.
                 If peak Then
                     cmd = Chr(&H59) & Chr(&H30) & Chr(13)
                     SendSerialData(cmd)
