@@ -23,6 +23,8 @@ Public Class Controller
     Public PeakFrequency As Decimal = 1000
     Public PeakDuty As Decimal = 80
     Public PeakTime As Decimal = 10
+    ''' <summary>While set, no command is answered, as with the cable pulled.</summary>
+    Public Unplugged As Boolean
     ''' <summary>The settings as they stood at the last save command (E or CFN).</summary>
     Public Saved As Controller
 
@@ -39,9 +41,13 @@ Public Class Controller
         End Select
     End Sub
 
-    ''' <summary>The whole reply to one command (sent without its carriage return).</summary>
+    ''' <summary>
+    ''' The whole reply to one command (sent without its carriage return); "" for no reply, as a
+    ''' PWMC400 gives to a bare carriage return out of config mode.
+    ''' </summary>
     Public Function Answer(ByVal command As String) As String
         SyncLock Me
+            If Unplugged OrElse (Model = "400" AndAlso command = "" AndAlso Not ConfigMode) Then Return ""
             Select Case Model
                 Case "400" : Return Answer400(command) & vbCrLf & ">"
                 Case "402" : Return Answer402(command) & vbCrLf & ">"
@@ -52,7 +58,7 @@ Public Class Controller
 
     Private Function Answer400(ByVal c As String) As String
         Select Case c.ToUpper()
-            Case "" : Return If(ConfigMode, "Config", "")
+            Case "" : Return "Config"
             Case "C1" : ConfigMode = True : Return "Config"
             Case "C0" : ConfigMode = False : Return ""
             Case "I" : Return "PWMC400 ser no=" & Serial & " hw=" & Hardware & " sw=" & Software
