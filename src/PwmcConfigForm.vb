@@ -323,14 +323,18 @@ Public Class PwmcConfigForm
     End Function
     ''' <summary>
     ''' Finds the key in strsearch inside rcvdata and returns all text after it, e.g. "hertz="
-    ''' in "...hertz=400 ..." gives "400 ...". If an exception is raised, the result is "" and
-    ''' err is 10.
+    ''' in "...hertz=400 ..." gives "400 ...". If the key is missing or an exception is raised,
+    ''' the result is "" and err is 10.
     ''' </summary>
     Friend Function Getstr() As Object
         Dim strsubstr As String = ""
         strloc = 0
         Try
             strloc = Me.rcvdata.IndexOf(strsearch)
+            If strloc < 0 Then
+                err = 10
+                Return ""
+            End If
             strloc = strloc + Len(strsearch)
             strsubstr = rcvdata.Substring(strloc)
             err = 0
@@ -368,10 +372,11 @@ Public Class PwmcConfigForm
                 strsearch = cmode
                 substr = Getstr()
                 ' No reply to the bare carriage return means config mode has to be entered
-                ' again. The "C1" reply is not read here.
+                ' again. The "C1" reply is read off before the next command.
                 If rcvdata = "" Then
                     cmd = "C1" + vbCr
                     SendSerialData(cmd)
+                    rcvdata = ReceiveSerialData()
                 End If
 
                 ' Str adds a leading space to non-negative numbers, so 400 Hz is sent as "H
@@ -432,7 +437,11 @@ Public Class PwmcConfigForm
                 cmd = "E" + vbCr
                 SendSerialData(cmd)
                 rcvdata = ReceiveSerialData()
-                Status.Text() = "PWMC400 Configuration saved"
+                If (err = 0) Then
+                    Status.Text() = "PWMC400 Configuration saved"
+                Else
+                    Status.Text() = "err" + Str(err)
+                End If
             Else
                 Status.Text() = "Device not available"
             End If
@@ -453,6 +462,7 @@ Public Class PwmcConfigForm
                 If rcvdata = "" Then
                     cmd = "C1" + vbCr
                     SendSerialData(cmd)
+                    rcvdata = ReceiveSerialData()
                 End If
                 read_params()
             Else
@@ -606,6 +616,7 @@ Public Class PwmcConfigForm
         If rcvdata = "" Then
             cmd = "C1" + vbCr
             SendSerialData(cmd)
+            rcvdata = ReceiveSerialData()
         End If
         cmd = "Q" + vbCr
         SendSerialData(cmd)

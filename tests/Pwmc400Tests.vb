@@ -45,11 +45,15 @@ Public Class Pwmc400Tests
     End Sub
 
     <Test>
-    Public Sub ConnectWithNoPortPickedSaysInvalidSerialPort()
+    Public Sub ConnectWithNoPortPickedOrAnotherModelOnThePortFindsNoPwmc400()
         p400.ConnectToolStripMenuItem.PerformClick()
         Assert.That(p400.Status.Text, [Is].EqualTo("Invalid Serial Port"))
         Assert.That(p400.SerialPort1.IsOpen, [Is].False)
         Assert.That(device.ConfigMode, [Is].False)
+        StartDevice("402", Port)
+        Connect()
+        Assert.That(p400.Status.Text, [Does].Not.Contain("PWMC400 device found"))
+        Assert.That(p400.SerialPort1.IsOpen Or p400.OperateToolStripMenuItem1.Enabled, [Is].False)
     End Sub
 
     <Test>
@@ -69,6 +73,14 @@ Public Class Pwmc400Tests
             Assert.That(state.DutyResolution, [Is].EqualTo(25))
             Assert.That(state.AnalogSource Or Not state.ReverseOutput Or state.ExternalEnable, [Is].False)
         Next
+        device.ConfigMode = False
+        p400.Button1.PerformClick()
+        device.Frequency = 999
+        p400.Button2.PerformClick()
+        Assert.That(p400.frequency.Value, [Is].EqualTo(999))
+        device.Unplugged = True
+        p400.Button1.PerformClick()
+        Assert.That(p400.Status.Text, [Is].EqualTo("err 3"))
     End Sub
 
     <Test>
@@ -80,6 +92,9 @@ Public Class Pwmc400Tests
         Assert.That(p400.frequency.Value, [Is].EqualTo(999))
         Assert.That(p400.AI.Checked And p400.DC1per.Checked And p400.OUTREV.Checked)
         Assert.That(p400.Startduty.Value, [Is].EqualTo(2))
+        device.ConfigMode = False : device.Frequency = 500
+        p400.Button2.PerformClick()
+        Assert.That(p400.frequency.Value, [Is].EqualTo(500))
     End Sub
 
     <Test>
@@ -125,6 +140,10 @@ Public Class Pwmc400Tests
         Assert.That(operate.a_duty.Text, [Is].EqualTo(" 50.5"))
         operate.Button2.PerformClick()
         Assert.That(p400.Visible And operate.IsDisposed And device.ConfigMode)
+        device.ConfigMode = False
+        p400.OperateToolStripMenuItem1.PerformClick()
+        Assert.That(Forms.Operate.Label1.Text, [Is].EqualTo("PWMC400 Analog Control Mode"))
+        Assert.That(Forms.Operate.a_duty.Text, [Is].EqualTo(" 50.5"))
     End Sub
 
     <Test>
