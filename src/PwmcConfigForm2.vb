@@ -271,6 +271,11 @@ Public Class PwmcConfigForm2
 
         Try
             numbytes = Me.rcvdata.IndexOf(strsearch)
+            If numbytes < 0 Then
+                'The search string is not in the reply.
+                err = 10
+                Return outstr
+            End If
             numbytes += Len(strsearch)
             outstr = Me.rcvdata.Substring(numbytes)
             err = 0
@@ -310,7 +315,11 @@ Public Class PwmcConfigForm2
             cmd = "E" & Chr(13)
             SendSerialData(cmd)
             rcvdata = CStr(ReceiveSerialData())
-            Me.Status.Text = "Current Configuration Saved" & vbCrLf
+            If err = 0 Then
+                Me.Status.Text = "Current Configuration Saved" & vbCrLf
+            Else
+                Status.Text = "Err " & Str(err) & vbCrLf
+            End If
         Else
             err = 6
             Status.Text = "Port not open" & vbCrLf
@@ -369,55 +378,62 @@ Public Class PwmcConfigForm2
             cmd = "Q" & Chr(13)
             SendSerialData(cmd)
             rcvdata = CStr(ReceiveSerialData())
-            strsearch = dcstr
-            strtocnvrt = CStr(Getstr())
-            ' Duty arrives in tenths of a percent: 455 means 45.5%. A 0 or 1000 while the control
-            ' held another value means the device clamped the output.
-            duty_rd = Getnum()
-            If duty_rd = 0 And dutycycle.Value * 10 <> 0 Then
-                Status.Text = "Output forced to 0%" & vbCrLf
-                ' "/" is floating division, so 455 / 10 gives 45.5, not 45.
-                dutycycle.Value = duty_rd / 10
-            ElseIf duty_rd = 1000 And dutycycle.Value * 10 <> 1000 Then
-                Status.Text = "Output forced to 100%" & vbCrLf
-                dutycycle.Value = duty_rd / 10
+            If rcvdata = "" Then
+                Status.Text = "Err " & Str(err) & vbCrLf
             Else
-                dutycycle.Value = duty_rd / 10
-            End If
-            dutycycle.Refresh()
-            strsearch = frqstr
-            strtocnvrt = CStr(Getstr())
-            freq_rd = CInt(Getnum())
-            ' Values below 10 are raised to the control's Minimum.
-            If freq_rd < 10 Then
-                frequency.Value = 10
-            Else
-                frequency.Value = freq_rd
-            End If
-            strsearch = statstr
-            strtocnvrt = CStr(Getstr())
-            ' Skips the one character after "Status =". The lengths 2, 9 and 10 match "OK", "Open
-            ' Load" and "Check Fuse".
-            status_string = strtocnvrt.Substring(1, 2)
-            If status_string = okstr Then
-                stat = 0
-            Else
-                status_string = strtocnvrt.Substring(1, 9)
-                If status_string = loadstr Then
-                    stat = 2
+                strsearch = dcstr
+                strtocnvrt = CStr(Getstr())
+                ' Duty arrives in tenths of a percent: 455 means 45.5%. A 0 or 1000 while the control
+                ' held another value means the device clamped the output.
+                duty_rd = Getnum()
+                If duty_rd = 0 And dutycycle.Value * 10 <> 0 Then
+                    Status.Text = "Output forced to 0%" & vbCrLf
+                    ' "/" is floating division, so 455 / 10 gives 45.5, not 45.
+                    dutycycle.Value = duty_rd / 10
+                ElseIf duty_rd = 1000 And dutycycle.Value * 10 <> 1000 Then
+                    Status.Text = "Output forced to 100%" & vbCrLf
+                    dutycycle.Value = duty_rd / 10
                 Else
-                    status_string = strtocnvrt.Substring(1, 10)
-                    If status_string = fusestr Then
-                        stat = 1
+                    dutycycle.Value = duty_rd / 10
+                End If
+                dutycycle.Refresh()
+                strsearch = frqstr
+                strtocnvrt = CStr(Getstr())
+                freq_rd = CInt(Getnum())
+                ' Values outside 10-1500 are held to the control's Minimum or Maximum.
+                If freq_rd < 10 Then
+                    frequency.Value = 10
+                ElseIf freq_rd > 1500 Then
+                    frequency.Value = 1500
+                Else
+                    frequency.Value = freq_rd
+                End If
+                strsearch = statstr
+                strtocnvrt = CStr(Getstr())
+                ' Skips the one character after "Status =". The lengths 2, 9 and 10 match "OK", "Open
+                ' Load" and "Check Fuse"; Mid takes what there is of a shorter text.
+                status_string = Mid(strtocnvrt, 2, 2)
+                If status_string = okstr Then
+                    stat = 0
+                Else
+                    status_string = Mid(strtocnvrt, 2, 9)
+                    If status_string = loadstr Then
+                        stat = 2
+                    Else
+                        status_string = Mid(strtocnvrt, 2, 10)
+                        If status_string = fusestr Then
+                            stat = 1
+                        End If
                     End If
                 End If
+                If stat = 1 Then
+                    Status.Text = "Check Fuse" & vbCrLf
+                ElseIf stat = 2 Then
+                    Status.Text = "Check Load" & vbCrLf
+                Else
+                    Status.Text = "Parameters read and updated" & vbCrLf
+                End If
             End If
-            If stat = 1 Then
-                Status.Text = "Check Fuse" & vbCrLf
-            ElseIf stat = 2 Then
-                Status.Text = "Check Load" & vbCrLf
-            End If
-            Status.Text = "Parameters read and updated" & vbCrLf
         Else
             err = 6
             Status.Text = "Port not open" & vbCrLf

@@ -65,7 +65,14 @@ Public Class Pwmc402Tests
         p402.ReadToolStripMenuItem.PerformClick()
         Assert.That(p402.frequency.Value, [Is].EqualTo(30))
         Assert.That(p402.dutycycle.Value, [Is].EqualTo(100))
-        Assert.That(p402.Status.Text, [Is].EqualTo("Parameters read and updated" & vbCrLf))
+        Assert.That(p402.Status.Text, [Is].EqualTo("Check Load" & vbCrLf))
+        device.Frequency = 2000 : device.LoadStatus = ""
+        p402.ReadToolStripMenuItem.PerformClick()
+        Assert.That(p402.frequency.Value, [Is].EqualTo(1500))
+        device.Unplugged = True
+        p402.ReadToolStripMenuItem.PerformClick()
+        Assert.That(p402.Status.Text, [Is].EqualTo("Err  3" & vbCrLf))
+        Assert.That(p402.frequency.Value, [Is].EqualTo(1500))
     End Sub
 
     <Test>
@@ -76,6 +83,9 @@ Public Class Pwmc402Tests
         p402.SaveToolStripMenuItem.PerformClick()
         Assert.That(device.Saved.Frequency, [Is].EqualTo(640))
         Assert.That(p402.Status.Text, [Is].EqualTo("Current Configuration Saved" & vbCrLf))
+        device.Unplugged = True
+        p402.SaveToolStripMenuItem.PerformClick()
+        Assert.That(p402.Status.Text, [Is].EqualTo("Err  3" & vbCrLf))
     End Sub
 
     <Test>
