@@ -380,13 +380,18 @@ Connectwhileend:
     ''' <summary>
     ''' Starts the result offset characters before the end of strsearch. With modestr (7 characters)
     ''' and offset 10, the start is 3 characters before "Mode = "; with offset 0 it is right after
-    ''' it. A negative start throws, err becomes 10 and "" is returned.
+    ''' it. A negative start throws, err becomes 10 and "" is returned; a missing strsearch gives
+    ''' the same.
     ''' </summary>
     Private Function Getmode(ByVal offset As Integer)
         Dim tmp As String = ""
         Dim temploc As Integer = 0
         Try
             temploc = rcvdata.IndexOf(strsearch)
+            If temploc < 0 Then
+                err = 10
+                Return (tmp)
+            End If
             temploc = temploc + (Len(strsearch) - offset)
             tmp = (rcvdata.Substring(temploc))
             err = 0
@@ -401,13 +406,17 @@ Connectwhileend:
     ''' <summary>
     ''' Returns everything in rcvdata after strsearch, not just the value. Getnum and Getdecnum rely
     ''' on Val stopping at the first character that cannot be part of a number, so " 1000 ..." gives
-    ''' 1000.
+    ''' 1000. When strsearch is missing, err becomes 10 and "" is returned.
     ''' </summary>
     Private Function Getstr() As Object
         Dim tmp As String = ""
         Dim temploc As Integer = 0
         Try
             temploc = rcvdata.IndexOf(strsearch)
+            If temploc < 0 Then
+                err = 10
+                Return (tmp)
+            End If
             temploc = temploc + Len(strsearch)
             tmp = (rcvdata.Substring(temploc))
             err = 0
@@ -625,8 +634,8 @@ Connectwhileend:
                 ElseIf pfreq_rd > 25000 Then
                     pfreq_rd = 25000
                 End If
+                pfrequency.Value = pfreq_rd
             End If
-            pfrequency.Value = pfreq_rd
         End If
 
         If err = 0 Then
@@ -998,7 +1007,11 @@ Connectwhileend:
             SendSerialData(cmd)
             sp_delay(0.5)
             rcvdata = ReceiveSerialData()
-            Status.Text = Chr(13) + Chr(10) + "Paramters saved"
+            If err = 0 Then
+                Status.Text = Chr(13) + Chr(10) + "Paramters saved"
+            Else
+                Status.AppendText(vbCrLf + "Err " + Str(err))
+            End If
 
         End If
 

@@ -121,6 +121,9 @@ Public Class Pwmc205Tests
         p205.SaveToolStripMenuItem.PerformClick()
         Assert.That(p205.Status.Text, [Is].EqualTo(vbCrLf & "Paramters saved"))
         Assert.That(device.Saved.Frequency & " " & device.Saved.PeakFrequency, [Is].EqualTo("9000 300"))
+        device.Unplugged = True
+        p205.SaveToolStripMenuItem.PerformClick()
+        StringAssert.EndsWith(vbCrLf & "Err  13", p205.Status.Text)
     End Sub
 
     <Test>
