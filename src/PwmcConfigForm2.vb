@@ -329,7 +329,7 @@ Public Class PwmcConfigForm2
 
     'Start of code to write parameters
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Set_F.Click
+    Private Sub Set_F_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Set_F.Click
         If SerialPort1.IsOpen Then
             If (connect = True) Then    'This only sets a parameter when a device is available
                 ' Frequency 250 sends "H250". The bare "H" that follows reads back the value the
@@ -445,7 +445,7 @@ Public Class PwmcConfigForm2
         End If
     End Sub
 
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Set_D.Click
+    Private Sub Set_D_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Set_D.Click
         If SerialPort1.IsOpen Then
             If (connect = True) Then    'This only sets a parameter when a device is available
                 ' 45.5% is sent as "D455". The control holds tenths, so the "0" format yields an

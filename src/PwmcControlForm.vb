@@ -477,7 +477,7 @@ Connectwhileend:
         Return (temp)
     End Function
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Set_F.Click
+    Private Sub Set_F_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Set_F.Click
 
 
         If SerialPort1.IsOpen Then
@@ -667,7 +667,7 @@ Connectwhileend:
 
     End Sub
 
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Set_D.Click
+    Private Sub Set_D_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Set_D.Click
 
 
         If SerialPort1.IsOpen Then
@@ -716,7 +716,7 @@ Connectwhileend:
 
     End Sub
 
-    Private Sub Button1_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If SerialPort1.IsOpen Then
             If connect Then
                 ' polarity flips after sending, without checking the reply. It mirrors the last
