@@ -54,7 +54,7 @@ Public Class PwmcConfigForm2
             SendSerialData(cmd)
             ' An empty reply means the port did not open or ReadTo timed out; err then holds the
             ' cause.
-            rcvdata = CStr(ReceiveSerialData())  'Gets a response; if none then no comm
+            rcvdata = ReceiveSerialData()  'Gets a response; if none then no comm
             If rcvdata = "" Then
                 Status.Text = "Err " & Str(err)
                 SerialPort1.Close()
@@ -64,14 +64,14 @@ Public Class PwmcConfigForm2
                 Status.Text = "PWMC402 device found" & vbCrLf
                 connect = True
                 strsearch = sernostr
-                strtocnvrt = CStr(Getstr())
-                serno = CInt(Getnum())
+                strtocnvrt = Getstr()
+                serno = Getnum()
                 strsearch = hwverstr
-                strtocnvrt = CStr(Getstr())
-                hwver = CInt(Getnum())
+                strtocnvrt = Getstr()
+                hwver = Getnum()
                 strsearch = swverstr
-                strtocnvrt = CStr(Getstr())
-                swver = CInt(Getnum())
+                strtocnvrt = Getstr()
+                swver = Getnum()
                 ' err here is the value left by the last Getnum call.
                 If err = 0 Then
                     hwinfo.Text = "Serial No. " & Str(serno) & vbCrLf & "H/W Version No. " & Str(hwver) & vbCrLf & "S/W Version No. " & Str(swver)
@@ -87,7 +87,7 @@ Public Class PwmcConfigForm2
             frequency.Value = 10
             dutycycle.Value = 0
             If SerialPort1.BytesToRead <> 0 Then
-                rcvdata = CStr(ReceiveSerialData())
+                rcvdata = ReceiveSerialData()
             End If
             ' If nothing was pending, rcvdata still holds the last reply, so an earlier successful
             ' exchange lets this path query again.
@@ -96,18 +96,18 @@ Public Class PwmcConfigForm2
             Else
                 cmd = "I" & Chr(13)
                 SendSerialData(cmd)
-                rcvdata = CStr(ReceiveSerialData())  'Gets a response; if none then no comm
+                rcvdata = ReceiveSerialData()  'Gets a response; if none then no comm
                 If rcvdata = "" Then
                     Status.Text = "Err " & Str(err) & vbCrLf
                 Else
                     Status.Text = "PWMC402 device found" & vbCrLf
                     connect = True
                     strsearch = sernostr
-                    strtocnvrt = CStr(Getstr())
-                    serno = CInt(Getnum())
+                    strtocnvrt = Getstr()
+                    serno = Getnum()
                     strsearch = swverstr
-                    strtocnvrt = CStr(Getstr())
-                    swver = CInt(Getnum())
+                    strtocnvrt = Getstr()
+                    swver = Getnum()
                     If err = 0 Then
                         ' This path parses no "hw=" field, so no hardware version is shown.
                         hwinfo.Text = "Serial No. " & Str(serno) & vbCrLf & "S/W Version No. " & Str(swver)
@@ -292,7 +292,7 @@ Public Class PwmcConfigForm2
         Dim outval As Integer = 0
 
         Try
-            outval = CInt(Val(Me.strtocnvrt))
+            outval = Val(Me.strtocnvrt)
             err = 0
         Catch ex As System.ArgumentException
             'The given string can not be converted
@@ -314,7 +314,7 @@ Public Class PwmcConfigForm2
         If SerialPort1.IsOpen Then
             cmd = "E" & Chr(13)
             SendSerialData(cmd)
-            rcvdata = CStr(ReceiveSerialData())
+            rcvdata = ReceiveSerialData()
             If err = 0 Then
                 Me.Status.Text = "Current Configuration Saved" & vbCrLf
             Else
@@ -336,15 +336,15 @@ Public Class PwmcConfigForm2
                 ' device applied, labelled "Freq=".
                 cmd = "H" & Format(frequency.Value, "0") & Chr(13) 'Frequency is requested in integer Hz
                 SendSerialData(cmd)
-                rcvdata = CStr(ReceiveSerialData())
+                rcvdata = ReceiveSerialData()
                 cmd = "H" & Chr(13)
                 SendSerialData(cmd)
-                rcvdata = CStr(ReceiveSerialData())
+                rcvdata = ReceiveSerialData()
                 If rcvdata = "" Then
                     Status.Text = "Err " & Str(err) & vbCrLf
                 Else
                     strsearch = freqstr
-                    strtocnvrt = CStr(Getstr())
+                    strtocnvrt = Getstr()
                     freq_rd = Getnum()
                     ' Clamped to the control's 10-1500 range, because setting Value outside
                     ' Minimum or Maximum throws.
@@ -377,12 +377,12 @@ Public Class PwmcConfigForm2
             ' the "Freq=" label in the "H" reply.
             cmd = "Q" & Chr(13)
             SendSerialData(cmd)
-            rcvdata = CStr(ReceiveSerialData())
+            rcvdata = ReceiveSerialData()
             If rcvdata = "" Then
                 Status.Text = "Err " & Str(err) & vbCrLf
             Else
                 strsearch = dcstr
-                strtocnvrt = CStr(Getstr())
+                strtocnvrt = Getstr()
                 ' Duty arrives in tenths of a percent: 455 means 45.5%. A 0 or 1000 while the control
                 ' held another value means the device clamped the output.
                 duty_rd = Getnum()
@@ -398,8 +398,8 @@ Public Class PwmcConfigForm2
                 End If
                 dutycycle.Refresh()
                 strsearch = frqstr
-                strtocnvrt = CStr(Getstr())
-                freq_rd = CInt(Getnum())
+                strtocnvrt = Getstr()
+                freq_rd = Getnum()
                 ' Values outside 10-1500 are held to the control's Minimum or Maximum.
                 If freq_rd < 10 Then
                     frequency.Value = 10
@@ -409,7 +409,7 @@ Public Class PwmcConfigForm2
                     frequency.Value = freq_rd
                 End If
                 strsearch = statstr
-                strtocnvrt = CStr(Getstr())
+                strtocnvrt = Getstr()
                 ' Skips the one character after "Status =". The lengths 2, 9 and 10 match "OK", "Open
                 ' Load" and "Check Fuse"; Mid takes what there is of a shorter text.
                 status_string = Mid(strtocnvrt, 2, 2)
@@ -452,17 +452,17 @@ Public Class PwmcConfigForm2
                 ' exact integer.
                 cmd = "D" & Format(dutycycle.Value * 10, "0") & Chr(13) 'Duty cycle is requested in integer
                 SendSerialData(cmd)
-                rcvdata = CStr(ReceiveSerialData())
+                rcvdata = ReceiveSerialData()
                 ' The read-back runs only if the set command's exchange left err at 0.
                 If err = 0 Then
                     cmd = "Q" & Chr(13)
                     SendSerialData(cmd)
-                    rcvdata = CStr(ReceiveSerialData())
+                    rcvdata = ReceiveSerialData()
                     If rcvdata = "" Then
                         Status.Text = "Err " & Str(err) & vbCrLf
                     Else
                         strsearch = dcstr
-                        strtocnvrt = CStr(Getstr())
+                        strtocnvrt = Getstr()
                         duty_rd = Getnum()
                         If duty_rd = 0 And dutycycle.Value * 10 <> 0 Then
                             Status.Text = "Output forced to 0%" & vbCrLf
