@@ -50,7 +50,7 @@ Public Class PwmcConfigForm2
             Status.Text = "Connecting ..."
             OpenSerialPort1(Portname)
             ' "I" asks for identity. The reply carries "ser no=", "hw=" and "sw=" fields.
-            cmd = "I" & Chr(13)
+            cmd = "I" & vbCr
             SendSerialData(cmd)
             ' An empty reply means the port did not open or ReadTo timed out; err then holds the
             ' cause.
@@ -94,7 +94,7 @@ Public Class PwmcConfigForm2
             If rcvdata = "" Then
                 Status.Text = "Err " & Str(err) & vbCrLf
             Else
-                cmd = "I" & Chr(13)
+                cmd = "I" & vbCr
                 SendSerialData(cmd)
                 rcvdata = ReceiveSerialData()  'Gets a response; if none then no comm
                 If rcvdata = "" Then
@@ -165,8 +165,8 @@ Public Class PwmcConfigForm2
     ''' The text written is Me.cmd, so callers set cmd first.
     ''' </summary>
     Public Sub SendSerialData(ByVal data As String)
-        ' Write does not append NewLine, so every command carries its own Chr(13).
-        Me.SerialPort1.NewLine = Chr(13)
+        ' Write does not append NewLine, so every command carries its own carriage return.
+        Me.SerialPort1.NewLine = vbCr
         ' With the port closed nothing is sent and err is left as it was.
         If SerialPort1.IsOpen Then
             Try
@@ -218,7 +218,7 @@ Public Class PwmcConfigForm2
         ' Portname is reset here even when ports exist, so Connect needs a port picked from the
         ' menu first.
         Portname = "None"
-        cmd = Chr(13)
+        cmd = vbCr
         frequency.Enabled = False
         frequency.Maximum = 1500
         frequency.Minimum = 10
@@ -235,7 +235,7 @@ Public Class PwmcConfigForm2
         Dim instr As String = ""
         Dim cntr As Integer
 
-        Me.SerialPort1.NewLine = Chr(13)
+        Me.SerialPort1.NewLine = vbCr
         cntr = 0
         If Me.SerialPort1.IsOpen Then
             Try
@@ -312,7 +312,7 @@ Public Class PwmcConfigForm2
     End Sub
     Private Sub SaveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripMenuItem.Click
         If SerialPort1.IsOpen Then
-            cmd = "E" & Chr(13)
+            cmd = "E" & vbCr
             SendSerialData(cmd)
             rcvdata = ReceiveSerialData()
             If err = 0 Then
@@ -334,10 +334,10 @@ Public Class PwmcConfigForm2
             If (connect = True) Then    'This only sets a parameter when a device is available
                 ' Frequency 250 sends "H250". The bare "H" that follows reads back the value the
                 ' device applied, labelled "Freq=".
-                cmd = "H" & Format(frequency.Value, "0") & Chr(13) 'Frequency is requested in integer Hz
+                cmd = "H" & Format(frequency.Value, "0") & vbCr 'Frequency is requested in integer Hz
                 SendSerialData(cmd)
                 rcvdata = ReceiveSerialData()
-                cmd = "H" & Chr(13)
+                cmd = "H" & vbCr
                 SendSerialData(cmd)
                 rcvdata = ReceiveSerialData()
                 If rcvdata = "" Then
@@ -375,7 +375,7 @@ Public Class PwmcConfigForm2
         If SerialPort1.IsOpen Then
             ' The "Q" reply uses the labels "duty =", "freq =" and "Status =", which differ from
             ' the "Freq=" label in the "H" reply.
-            cmd = "Q" & Chr(13)
+            cmd = "Q" & vbCr
             SendSerialData(cmd)
             rcvdata = ReceiveSerialData()
             If rcvdata = "" Then
@@ -450,12 +450,12 @@ Public Class PwmcConfigForm2
             If (connect = True) Then    'This only sets a parameter when a device is available
                 ' 45.5% is sent as "D455". The control holds tenths, so the "0" format yields an
                 ' exact integer.
-                cmd = "D" & Format(dutycycle.Value * 10, "0") & Chr(13) 'Duty cycle is requested in integer
+                cmd = "D" & Format(dutycycle.Value * 10, "0") & vbCr 'Duty cycle is requested in integer
                 SendSerialData(cmd)
                 rcvdata = ReceiveSerialData()
                 ' The read-back runs only if the set command's exchange left err at 0.
                 If err = 0 Then
-                    cmd = "Q" & Chr(13)
+                    cmd = "Q" & vbCr
                     SendSerialData(cmd)
                     rcvdata = ReceiveSerialData()
                     If rcvdata = "" Then

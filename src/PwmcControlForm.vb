@@ -57,7 +57,7 @@ Public Class PwmcControlForm
 
             Status.Text = "Connecting ..."
 
-            cmd = Chr(&H49) & Chr(&HD)
+            cmd = Chr(&H49) & vbCr
             ' Drops any bytes left from earlier traffic, so the reply parsed below belongs to this
             ' identify command.
             SerialPort1.DiscardInBuffer()
@@ -69,12 +69,12 @@ Public Class PwmcControlForm
             ' An empty reply means no '*'-terminated answer came within ReadTimeout. The port is
             ' closed so that the next Connect opens it again.
             If rcvdata = "" Then
-                Status.Text = Chr(13) + Chr(10) + "Err " + Str(err)
+                Status.Text = vbCrLf + "Err " + Str(err)
                 SerialPort1.Close()
                 err = 0
                 GoTo Connectwhileend
             Else
-                Status.Text = "PWMC205 device found" & Chr(13) & Chr(10)
+                Status.Text = "PWMC205 device found" & vbCrLf
                 connect = True
 
                 ' Example: if the text after "rev" is " 3.2 (...)", swver becomes " 3.2 " and
@@ -97,7 +97,7 @@ Public Class PwmcControlForm
 
                 ' hwinfo is updated only if the serial number parse left err at 0.
                 If err = 0 Then
-                    hwinfo.Text = "Serial No. " + Str(serno) + Chr(13) + Chr(10) + "S/W Version No. " + swver
+                    hwinfo.Text = "Serial No. " + Str(serno) + vbCrLf + "S/W Version No. " + swver
                 End If
 
 
@@ -105,16 +105,16 @@ Public Class PwmcControlForm
             ' The replies to S, A0 and M0 are read and dropped. Every command has to be followed
             ' by one ReceiveSerialData, so that the next ReadTo("*") starts at the reply to the
             ' next command.
-            cmd = "S" + Chr(13)
+            cmd = "S" + vbCr
             SendSerialData(cmd)
             sp_delay(1)
             rcvdata = ReceiveSerialData()
 
-            cmd = "A0" + Chr(13)
+            cmd = "A0" + vbCr
             SendSerialData(cmd)
             sp_delay(1)
             rcvdata = ReceiveSerialData()
-            cmd = "M0" + Chr(13)
+            cmd = "M0" + vbCr
             SendSerialData(cmd)
             sp_delay(1)
             rcvdata = ReceiveSerialData()
@@ -229,7 +229,7 @@ Connectwhileend:
         ' ReceiveSerialData sets err again at its start, so after a send and receive pair, err
         ' reflects the receive.
         err = 99
-        SerialPort1.NewLine = Chr(13).ToString
+        SerialPort1.NewLine = vbCr
 
         If SerialPort1.IsOpen Then
 
@@ -295,7 +295,7 @@ Connectwhileend:
             Status.Text = "No COM Ports available"
         End If
         err = 0
-        cmd = Chr(13)
+        cmd = vbCr
 
         Port = False
         ' Portname stays "None" until a port is picked, so Connect only reports "Invalid COM Port"
@@ -343,7 +343,7 @@ Connectwhileend:
         Dim strOflag As String = "0"
 
         err = 0
-        SerialPort1.NewLine = Chr(13).ToString
+        SerialPort1.NewLine = vbCr
         cnt = 0
         If SerialPort1.IsOpen Then
 
@@ -488,7 +488,7 @@ Connectwhileend:
 
                 ' No decimals are sent: 1000 becomes "1000", then a carriage return ends the
                 ' command.
-                cmd = Chr(&H46) & Format(Frequency.Value, "0") + Chr(13)
+                cmd = Chr(&H46) & Format(Frequency.Value, "0") + vbCr
                 SendSerialData(cmd)
                 sp_delay(0.5)
 
@@ -497,7 +497,7 @@ Connectwhileend:
 
                 ' Reads the parameters back, so the box shows what the board accepted rather than
                 ' what was typed.
-                cmd = Chr(&H52) & Chr(13)
+                cmd = Chr(&H52) & vbCr
                 SendSerialData(cmd)
                 sp_delay(0.5)
 
@@ -538,7 +538,7 @@ Connectwhileend:
     Private Sub get_params()
         Dim M As String = ""
         If err = 0 Then
-            cmd = Chr(&H52) & Chr(13)
+            cmd = Chr(&H52) & vbCr
             SendSerialData(cmd)
             sp_delay(1)
             Status.Text = "Reading parameters."
@@ -612,7 +612,7 @@ Connectwhileend:
         Dim M As String = ""
         If err = 0 Then
 
-            cmd = Chr(&H59) & Chr(13)
+            cmd = Chr(&H59) & vbCr
             SendSerialData(cmd)
             sp_delay(1)
 
@@ -620,7 +620,7 @@ Connectwhileend:
 
             If rcvdata = "" Then
 
-                Status.Text = Chr(13) + Chr(10) + "Err " + Str(err)
+                Status.Text = vbCrLf + "Err " + Str(err)
             Else
                 ' These labels, runs of spaces included, must match the reply to the Y command
                 ' exactly.
@@ -676,13 +676,13 @@ Connectwhileend:
             If connect Then
 
                 ' One decimal place is sent, so 50 becomes "50.0".
-                cmd = Chr(&H44) & Format(dutycycle.Value, "##0.0") & Chr(13)
+                cmd = Chr(&H44) & Format(dutycycle.Value, "##0.0") & vbCr
                 SendSerialData(cmd)
                 sp_delay(0.5)
 
                 rcvdata = ReceiveSerialData()
 
-                cmd = Chr(&H52) & Chr(13)
+                cmd = Chr(&H52) & vbCr
                 SendSerialData(cmd)
                 sp_delay(0.5)
 
@@ -700,12 +700,12 @@ Connectwhileend:
 
                 End If
             Else
-                Status.Text = Chr(13) + Chr(10) + "Device not available"
+                Status.Text = vbCrLf + "Device not available"
             End If
 
         Else
             err = 6
-            Status.Text = Chr(13) + Chr(10) + "Port not open"
+            Status.Text = vbCrLf + "Port not open"
         End If
 
     End Sub
@@ -722,7 +722,7 @@ Connectwhileend:
                 ' polarity flips after sending, without checking the reply. It mirrors the last
                 ' command sent until Read refreshes it from the board.
                 If polarity Then
-                    cmd = Chr(&H50) & Chr(&H30) & Chr(13)
+                    cmd = Chr(&H50) & Chr(&H30) & vbCr
                     SendSerialData(cmd)
                     sp_delay(0.5)
                     rcvdata = ReceiveSerialData()
@@ -730,7 +730,7 @@ Connectwhileend:
                     Button1.Text = "Set Polarity High"
 
                 Else
-                    cmd = Chr(&H50) & Chr(&H31) & Chr(13)
+                    cmd = Chr(&H50) & Chr(&H31) & vbCr
                     SendSerialData(cmd)
                     sp_delay(0.5)
                     rcvdata = ReceiveSerialData()
@@ -739,11 +739,11 @@ Connectwhileend:
 
                 End If
             Else
-                Status.Text = Chr(13) + Chr(10) + "Device not available"
+                Status.Text = vbCrLf + "Device not available"
             End If
         Else
             err = 6
-            Status.Text = Chr(13) + Chr(10) + "Port not open"
+            Status.Text = vbCrLf + "Port not open"
         End If
 
     End Sub
@@ -752,7 +752,7 @@ Connectwhileend:
         If SerialPort1.IsOpen Then
             If connect Then
                 If pwmon Then
-                    cmd = Chr(&H53) & Chr(13)
+                    cmd = Chr(&H53) & vbCr
                     SendSerialData(cmd)
                     sp_delay(0.5)
                     rcvdata = ReceiveSerialData()
@@ -760,7 +760,7 @@ Connectwhileend:
                     pwmon = False
 
                 Else
-                    cmd = Chr(&H45) & Chr(13)
+                    cmd = Chr(&H45) & vbCr
                     SendSerialData(cmd)
                     sp_delay(0.5)
                     rcvdata = ReceiveSerialData()
@@ -768,11 +768,11 @@ Connectwhileend:
                     pwmon = True
                 End If
             Else
-                Status.Text = Chr(13) + Chr(10) + "Device not available"
+                Status.Text = vbCrLf + "Device not available"
             End If
         Else
             err = 6
-            Status.Text = Chr(13) + Chr(10) + "Port not open"
+            Status.Text = vbCrLf + "Port not open"
         End If
     End Sub
 
@@ -785,14 +785,14 @@ Connectwhileend:
 
             If connect Then
 
-                cmd = Chr(&H59) & Chr(&H46) & Format(pfrequency.Value, "0") + Chr(13)
+                cmd = Chr(&H59) & Chr(&H46) & Format(pfrequency.Value, "0") + vbCr
                 SendSerialData(cmd)
                 sp_delay(0.5)
 
 
                 rcvdata = ReceiveSerialData()
 
-                cmd = Chr(&H59) & Chr(13)
+                cmd = Chr(&H59) & vbCr
                 SendSerialData(cmd)
                 sp_delay(0.5)
 
@@ -800,7 +800,7 @@ Connectwhileend:
 
                 If rcvdata = "" Then
 
-                    Status.Text = Chr(13) + Chr(10) + "Err " + Str(err)
+                    Status.Text = vbCrLf + "Err " + Str(err)
                 Else
 
                     strsearch = "PNH Peak Frequency   = "
@@ -818,12 +818,12 @@ Connectwhileend:
                 pfrequency.Value = pfreq_rd
 
             Else
-                Status.Text = Chr(13) + Chr(10) + "Device not available"
+                Status.Text = vbCrLf + "Device not available"
             End If
 
         Else
             err = 6
-            Status.Text = Chr(13) + Chr(10) + "Port not open"
+            Status.Text = vbCrLf + "Port not open"
         End If
     End Sub
 
@@ -835,13 +835,13 @@ Connectwhileend:
 
             If connect Then
 
-                cmd = Chr(&H59) & Chr(&H44) & Format(pdutycycle.Value, "##0.0") & Chr(13)
+                cmd = Chr(&H59) & Chr(&H44) & Format(pdutycycle.Value, "##0.0") & vbCr
                 SendSerialData(cmd)
                 sp_delay(0.5)
 
                 rcvdata = ReceiveSerialData()
 
-                cmd = Chr(&H59) & Chr(13)
+                cmd = Chr(&H59) & vbCr
                 SendSerialData(cmd)
                 sp_delay(0.5)
 
@@ -858,12 +858,12 @@ Connectwhileend:
 
                 End If
             Else
-                Status.Text = Chr(13) + Chr(10) + "Device not available"
+                Status.Text = vbCrLf + "Device not available"
             End If
 
         Else
             err = 6
-            Status.Text = Chr(13) + Chr(10) + "Port not open"
+            Status.Text = vbCrLf + "Port not open"
         End If
 
     End Sub
@@ -877,13 +877,13 @@ Connectwhileend:
 
                 ' One decimal place and up to four integer digits, matching ptime's 0.1 to 5000
                 ' range; 12.5 is sent as "12.5".
-                cmd = Chr(&H59) & Chr(&H54) & Format(ptime.Value, "###0.0") & Chr(13)
+                cmd = Chr(&H59) & Chr(&H54) & Format(ptime.Value, "###0.0") & vbCr
                 SendSerialData(cmd)
                 sp_delay(0.5)
 
                 rcvdata = ReceiveSerialData()
 
-                cmd = Chr(&H59) & Chr(13)
+                cmd = Chr(&H59) & vbCr
                 SendSerialData(cmd)
                 sp_delay(0.5)
 
@@ -900,12 +900,12 @@ Connectwhileend:
 
                 End If
             Else
-                Status.Text = Chr(13) + Chr(10) + "Device not available"
+                Status.Text = vbCrLf + "Device not available"
             End If
 
         Else
             err = 6
-            Status.Text = Chr(13) + Chr(10) + "Port not open"
+            Status.Text = vbCrLf + "Port not open"
         End If
     End Sub
 
@@ -915,7 +915,7 @@ Connectwhileend:
                 ' peak follows the PNH Mode reply, read on connect and by Read, and flips with each
                 ' click.
                 If peak Then
-                    cmd = Chr(&H59) & Chr(&H30) & Chr(13)
+                    cmd = Chr(&H59) & Chr(&H30) & vbCr
                     SendSerialData(cmd)
                     sp_delay(0.5)
                     rcvdata = ReceiveSerialData()
@@ -923,7 +923,7 @@ Connectwhileend:
                     peak = False
 
                 Else
-                    cmd = Chr(&H59) & Chr(&H31) & Chr(13)
+                    cmd = Chr(&H59) & Chr(&H31) & vbCr
                     SendSerialData(cmd)
                     sp_delay(0.5)
                     rcvdata = ReceiveSerialData()
@@ -931,11 +931,11 @@ Connectwhileend:
                     peak = True
                 End If
             Else
-                Status.Text = Chr(13) + Chr(10) + "Device not available"
+                Status.Text = vbCrLf + "Device not available"
             End If
         Else
             err = 6
-            Status.Text = Chr(13) + Chr(10) + "Port not open"
+            Status.Text = vbCrLf + "Port not open"
         End If
 
     End Sub
@@ -946,7 +946,7 @@ Connectwhileend:
                 ' digen starts False at Load and is changed only here; no reply from the board
                 ' updates it.
                 If digen Then
-                    cmd = Chr(&H4D) & Chr(&H30) & Chr(13)
+                    cmd = Chr(&H4D) & Chr(&H30) & vbCr
                     SendSerialData(cmd)
                     sp_delay(0.5)
                     rcvdata = ReceiveSerialData()
@@ -954,7 +954,7 @@ Connectwhileend:
                     digen = False
 
                 Else
-                    cmd = Chr(&H4D) & Chr(&H31) & Chr(13)
+                    cmd = Chr(&H4D) & Chr(&H31) & vbCr
                     SendSerialData(cmd)
                     sp_delay(0.5)
                     rcvdata = ReceiveSerialData()
@@ -962,11 +962,11 @@ Connectwhileend:
                     digen = True
                 End If
             Else
-                Status.Text = Chr(13) + Chr(10) + "Device not available"
+                Status.Text = vbCrLf + "Device not available"
             End If
         Else
             err = 6
-            Status.Text = Chr(13) + Chr(10) + "Port not open"
+            Status.Text = vbCrLf + "Port not open"
         End If
 
 
@@ -1003,12 +1003,12 @@ Connectwhileend:
         If SerialPort1.IsOpen Then
             Me.Focus()
 
-            cmd = "CFN" + Chr(13)
+            cmd = "CFN" + vbCr
             SendSerialData(cmd)
             sp_delay(0.5)
             rcvdata = ReceiveSerialData()
             If err = 0 Then
-                Status.Text = Chr(13) + Chr(10) + "Paramters saved"
+                Status.Text = vbCrLf + "Paramters saved"
             Else
                 Status.AppendText(vbCrLf + "Err " + Str(err))
             End If
