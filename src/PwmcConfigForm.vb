@@ -296,16 +296,13 @@ Public Class PwmcConfigForm
         Dim Mesg As String = ""
         Dim msg As String = ""
         Dim numb_chars As Integer
-        Dim tmp As Integer
         SerialPort1.NewLine = vbCr
-        tmp = 0
         If (SerialPort1.IsOpen = True) Then
             Try
                 ' The device ends each reply with a ">" prompt. ReadTo returns the text before
                 ' it and drops the ">". On a 500 ms timeout the result is "" and err is 3.
                 msg = SerialPort1.ReadTo(">")
                 err = 0
-                tmp = tmp + 1
             Catch AccessEx As System.AccessViolationException
                 Status.Text = AccessEx.Message
                 err = 1

@@ -233,15 +233,12 @@ Public Class PwmcConfigForm2
         Dim bytes As Integer
         Dim outstr As String = ""
         Dim instr As String = ""
-        Dim cntr As Integer
 
         Me.SerialPort1.NewLine = vbCr
-        cntr = 0
         If Me.SerialPort1.IsOpen Then
             Try
                 instr = SerialPort1.ReadTo(">")    'Receives till a ">" is encountered
                 err = 0
-                cntr += 1
             Catch ex As System.AccessViolationException
                 'An attempt was made to access address outside the acceptable
                 'range of the central processor unit (CPU)

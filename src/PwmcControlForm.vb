@@ -45,8 +45,6 @@ Public Class PwmcControlForm
     End Sub
 
     Private Sub ConnectToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConnectToolStripMenuItem.Click
-        Dim P As New PwmcControlForm
-
         If SerialPort1.IsOpen Then
         Else
             OpenSerialPort1(Portname)
@@ -337,14 +335,11 @@ Connectwhileend:
 
     Private Function ReceiveSerialData() As Object
         Dim Bytesread As Integer
-        Dim cnt As Integer
         Dim returnStr As String = ""
         Dim returnStr1 As String = ""
-        Dim strOflag As String = "0"
 
         err = 0
         SerialPort1.NewLine = vbCr
-        cnt = 0
         If SerialPort1.IsOpen Then
 
             Try
@@ -353,9 +348,7 @@ Connectwhileend:
                 ' other failure the result is "" and err is nonzero, so callers treat "" as no
                 ' reply.
                 returnStr = SerialPort1.ReadTo("*")
-                strOflag = returnStr
                 err = 0
-                cnt += 1
             Catch ex As AccessViolationException
                 Status.AppendText(vbCrLf & ex.Message)
                 err = 11
