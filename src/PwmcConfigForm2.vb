@@ -262,19 +262,17 @@ Public Class PwmcConfigForm2
     'This routine extracts a string given a search string
     Private Function Getstr() As Object
         Dim outstr As String = ""
-        Dim numbytes As Integer
-
-        numbytes = 0
+        Dim temploc As Integer
 
         Try
-            numbytes = Me.rcvdata.IndexOf(strsearch)
-            If numbytes < 0 Then
+            temploc = Me.rcvdata.IndexOf(strsearch)
+            If temploc < 0 Then
                 'The search string is not in the reply.
                 err = 10
                 Return outstr
             End If
-            numbytes += Len(strsearch)
-            outstr = Me.rcvdata.Substring(numbytes)
+            temploc += Len(strsearch)
+            outstr = Me.rcvdata.Substring(temploc)
             err = 0
         Catch ex As Exception
             'The function is unable to extract the string.
