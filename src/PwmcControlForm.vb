@@ -149,7 +149,7 @@ Connectwhileend:
                 Label7.Enabled = True
                 Button5.Enabled = True
                 Button6.Enabled = True
-                get_params1()
+                get_peak_params()
 
             End If
         End If
@@ -601,7 +601,7 @@ Connectwhileend:
         End If
 
     End Sub
-    Private Sub get_params1()
+    Private Sub get_peak_params()
         Dim M As String = ""
         If err = 0 Then
 
@@ -968,7 +968,7 @@ Connectwhileend:
     Private Sub ReadToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadToolStripMenuItem.Click
         If SerialPort1.IsOpen Then
             Me.Focus()
-            ' get_params and get_params1 run only while err is 0.
+            ' get_params and get_peak_params run only while err is 0.
             err = 0
 
             ' BytesToRead is converted to Boolean, so any pending byte counts. A pending reply is
@@ -979,7 +979,7 @@ Connectwhileend:
             get_params()
 
             If swvernum >= 3.2 Then
-                get_params1()
+                get_peak_params()
 
             End If
 
